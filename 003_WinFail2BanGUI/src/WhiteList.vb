@@ -1,0 +1,2 @@
+Partial Public Class WhiteList
+End Class

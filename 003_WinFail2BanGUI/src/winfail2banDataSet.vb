@@ -1,0 +1,2 @@
+Partial Public Class winfail2banDataSet
+End Class
