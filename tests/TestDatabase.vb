@@ -10,7 +10,7 @@ Imports Mono.Data.Sqlite
 ''' winfail2ban.mdb and log.txt named as the program names them; the database is read with SQLite.
 ''' </summary>
 Module TestDatabase
-    Public ReadOnly DatabaseFile As String = AppDomain.CurrentDomain.BaseDirectory & "winfail2ban.mdb"
+    Public ReadOnly DatabaseFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "winfail2ban.mdb")
     Public ReadOnly LogFile As String = AppDomain.CurrentDomain.BaseDirectory & "\log.txt"
 
     ''' <summary>Closes the data layer's shared connection and deletes the file.</summary>
@@ -28,8 +28,8 @@ Module TestDatabase
         Call New DataLayer.DBClass().InsertAttack("0.0.0.0", 1, Now)
     End Sub
 
-    Public Function Query(ByVal sql As String) As Object
-        Using connection As New SqliteConnection("Data Source=" & DatabaseFile)
+    Public Function Query(ByVal sql As String, Optional ByVal file As String = Nothing) As Object
+        Using connection As New SqliteConnection("Data Source=" & If(file, DatabaseFile))
             connection.Open()
             Using command As New SqliteCommand(sql, connection)
                 Return command.ExecuteScalar()

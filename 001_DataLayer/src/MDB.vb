@@ -9,7 +9,7 @@ Module MDB
 
     ' Private variables
     Private MDBConn As OleDbConnection
-    Private Priv_MDBFileName As String = AppDomain.CurrentDomain.BaseDirectory & "winfail2ban.mdb"
+    Private Priv_MDBFileName As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "winfail2ban.mdb")
     ''' <summary>
     ''' While this is True, StopConn is never reached from the query methods.
     ''' </summary>
