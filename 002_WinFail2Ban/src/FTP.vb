@@ -29,6 +29,8 @@ Module FTP
 
         Dim info As New DirectoryInfo(logLocation)
         Dim logFiles As FileInfo() = info.GetFiles("*.log")
+        ' Log files are named by date, so in name order the newest comes last.
+        Array.Sort(logFiles, Function(x, y) String.Compare(x.Name, y.Name, StringComparison.OrdinalIgnoreCase))
         For Each fileinfo As FileInfo In logFiles
             rv = fileinfo.FullName
         Next

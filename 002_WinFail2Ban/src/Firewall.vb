@@ -74,9 +74,18 @@ Public Class Firewall
     Private Sub Ban_IPTable(ByVal IPAddress As String)
         Try
             If _VerboseLogging Then Utilities.TextFileLogging("Ban_IPTable " & IPAddress)
+            'Only well-formed IP addresses are passed to the command line
+            Dim ParsedIP As System.Net.IPAddress = Nothing
+            If Not System.Net.IPAddress.TryParse(IPAddress, ParsedIP) Then Return
+            IPAddress = ParsedIP.ToString()
+            Dim EventLogName As String = System.Reflection.Assembly.GetExecutingAssembly().GetName().Name
+            EventLog.WriteEntry(EventLogName, "Banned IP " & IPAddress & " using WINDOWS FIREWALL")
 
+            'Block the address with a Windows Firewall rule
+            Dim mystring As String = RunCommand("netsh advfirewall firewall add rule name=""" & EventLogName & " " & IPAddress & """ dir=in action=block remoteip=" & IPAddress)
+            If _VerboseLogging Then Utilities.TextFileLogging("Ban_IPTable Output: " & mystring)
         Catch ex As Exception
-
+            Utilities.TextFileLogging(ex.ToString)
         End Try
     End Sub
 
@@ -94,25 +103,34 @@ Public Class Firewall
             ' ROUTE fails.
             EventLog.WriteEntry(EventLogName, "Banned IP " & IPAddress & " using BAD ROUTE to " & _BadGateway)
 
-            Dim myProcess As New Process()
-            Dim myStreamReader As StreamReader
-            Dim mystring As String = ""
             'Start ROUTE process using command line
-            myProcess.StartInfo.FileName = "cmd.exe"
-            myProcess.StartInfo.Arguments = "/C ROUTE ADD " & IPAddress & " MASK 255.255.255.255 " & _BadGateway
-            myProcess.StartInfo.UseShellExecute = False
-            myProcess.StartInfo.RedirectStandardOutput = True
-            myProcess.Start()
-            myStreamReader = myProcess.StandardOutput
-            'Read the standard output of the route process
-            mystring = myStreamReader.ReadToEnd
-            ' This waits at most 30 seconds, then carries on whether or not ROUTE has exited.
-            myProcess.WaitForExit(30000)
+            Dim mystring As String = RunCommand("ROUTE ADD " & IPAddress & " MASK 255.255.255.255 " & _BadGateway)
             If _VerboseLogging Then Utilities.TextFileLogging("Ban_BadRoute Output: " & mystring)
         Catch ex As Exception
             Utilities.TextFileLogging(ex.ToString)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Runs a command through cmd.exe
+    ''' </summary>
+    ''' <returns>What the command printed</returns>
+    Private Function RunCommand(ByVal Command As String) As String
+        Dim myProcess As New Process()
+        Dim myStreamReader As StreamReader
+        Dim mystring As String = ""
+        myProcess.StartInfo.FileName = "cmd.exe"
+        myProcess.StartInfo.Arguments = "/C " & Command
+        myProcess.StartInfo.UseShellExecute = False
+        myProcess.StartInfo.RedirectStandardOutput = True
+        myProcess.Start()
+        myStreamReader = myProcess.StandardOutput
+        'Read the standard output of the process
+        mystring = myStreamReader.ReadToEnd
+        ' This waits at most 30 seconds, then carries on whether or not the command has exited.
+        myProcess.WaitForExit(30000)
+        Return mystring
+    End Function
 
     ''' <summary>
     '''Obtain Current Machine IP Address

@@ -81,6 +81,8 @@ Public Class WinService
 
             ' Start the thread
             Thread1 = New Thread(AddressOf WaitForEvent)
+            ' A background thread, so that the process can end once the service has stopped.
+            Thread1.IsBackground = True
             Thread1.Start()
         Catch ex As Exception
             TextFileLogging(ex.ToString)

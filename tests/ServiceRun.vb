@@ -1,0 +1,75 @@
+Imports System.IO
+Imports System.Xml
+
+''' <summary>
+''' The service started as the README starts it: the build's output folder copied to a folder of its
+''' own with a new database, settings changed in its winfail2ban.exe.config, its own event log,
+''' stubs/ on PATH, run by mono-service until Dispose stops it.
+''' </summary>
+Public NotInheritable Class ServiceRun
+    Implements IDisposable
+
+    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "winfail2ban-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Host As Process
+
+    Public Sub New(ParamArray settings() As String)
+        Directory.CreateDirectory(Folder)
+        For Each file In Directory.GetFiles(Path.Combine(Root, "bin"))
+            IO.File.Copy(file, Path.Combine(Folder, Path.GetFileName(file)))
+        Next
+        NewDatabase()
+        IO.File.Copy(DatabaseFile, Path.Combine(Folder, "winfail2ban.mdb"))
+        Dim config As New XmlDocument
+        config.Load(Path.Combine(Folder, "winfail2ban.exe.config"))
+        For Each setting In settings
+            Dim pair = setting.Split({"="c}, 2)
+            config.SelectSingleNode("//appSettings/add[@key='" & pair(0) & "']/@value").Value = pair(1)
+        Next
+        config.Save(Path.Combine(Folder, "winfail2ban.exe.config"))
+
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & Path.Combine(Folder, "eventlog"))
+        Dim start As New ProcessStartInfo("mono-service", "--no-daemon -l:" & Path.Combine(Folder, "WinFail2Ban.lock") & " winfail2ban.exe") With {
+            .WorkingDirectory = Folder, .UseShellExecute = False}
+        start.EnvironmentVariables("PATH") = Path.Combine(Root, "stubs") & ":" & start.EnvironmentVariables("PATH")
+        Host = Process.Start(start)
+        WaitFor(Function() Log.Contains("Starting "))
+    End Sub
+
+    Public ReadOnly Property Log As String
+        Get
+            Return If(File.Exists(Path.Combine(Folder, "log.txt")), File.ReadAllText(Path.Combine(Folder, "log.txt")), "")
+        End Get
+    End Property
+
+    ''' <summary>Writes an entry to the service's event log once its watch runs (verbose logging).</summary>
+    Public Sub Raise(ByVal source As String, ByVal eventID As Integer, ByVal message As String)
+        WaitFor(Function() Log.Contains("Wait for events..."))
+        Threading.Thread.Sleep(1000)
+        EventLog.WriteEntry(source, message, EventLogEntryType.FailureAudit, eventID)
+    End Sub
+
+    Public Function Query(ByVal sql As String) As Object
+        Return TestDatabase.Query(sql, Path.Combine(Folder, "winfail2ban.mdb"))
+    End Function
+
+    Public Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim deadline = Now.AddSeconds(20)
+        Do Until condition()
+            If Now > deadline Then Throw New TimeoutException()
+            Threading.Thread.Sleep(200)
+        Loop
+    End Sub
+
+    ''' <summary>Stops the service as the README does, and waits for its process to end.</summary>
+    Public Sub [Stop]()
+        If Host.HasExited Then Return
+        Process.Start("kill", File.ReadAllText(Path.Combine(Folder, "WinFail2Ban.lock")).Trim()).WaitForExit()
+        Host.WaitForExit(20000)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        [Stop]()
+        Directory.Delete(Folder, True)
+    End Sub
+End Class
