@@ -2,20 +2,22 @@ Imports System.IO
 Imports System.Xml
 
 ''' <summary>
-''' The service started as the README starts it: the build's output folder copied to a folder of its
-''' own with a new database, settings changed in its winfail2ban.exe.config, its own event log,
-''' stubs/ on PATH, run by mono-service until Dispose stops it.
+''' The service started as the README starts it: the build's programs and settings copied to a
+''' folder of its own with a new database, settings changed in its winfail2ban.exe.config, its own
+''' event log, stubs/ on PATH, run by mono-service until Dispose stops it.
 ''' </summary>
 Public NotInheritable Class ServiceRun
     Implements IDisposable
 
-    Private Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+    Public Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "winfail2ban-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly Host As Process
+    ' Beside the test assembly, where the settings window in this process looks for it.
+    Private Shared ReadOnly LockFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WinFail2Ban.lock")
 
     Public Sub New(ParamArray settings() As String)
         Directory.CreateDirectory(Folder)
-        For Each file In Directory.GetFiles(Path.Combine(Root, "bin"))
+        For Each file In {"*.exe", "*.dll", "*.config"}.SelectMany(Function(pattern) Directory.GetFiles(Path.Combine(Root, "bin"), pattern))
             IO.File.Copy(file, Path.Combine(Folder, Path.GetFileName(file)))
         Next
         NewDatabase()
@@ -29,7 +31,7 @@ Public NotInheritable Class ServiceRun
         config.Save(Path.Combine(Folder, "winfail2ban.exe.config"))
 
         Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & Path.Combine(Folder, "eventlog"))
-        Dim start As New ProcessStartInfo("mono-service", "--no-daemon -l:" & Path.Combine(Folder, "WinFail2Ban.lock") & " winfail2ban.exe") With {
+        Dim start As New ProcessStartInfo("mono-service", "--no-daemon -l:" & LockFile & " winfail2ban.exe") With {
             .WorkingDirectory = Folder, .UseShellExecute = False}
         start.EnvironmentVariables("PATH") = Path.Combine(Root, "stubs") & ":" & start.EnvironmentVariables("PATH")
         Host = Process.Start(start)
@@ -64,7 +66,7 @@ Public NotInheritable Class ServiceRun
     ''' <summary>Stops the service as the README does, and waits for its process to end.</summary>
     Public Sub [Stop]()
         If Host.HasExited Then Return
-        Process.Start("kill", File.ReadAllText(Path.Combine(Folder, "WinFail2Ban.lock")).Trim()).WaitForExit()
+        Process.Start("kill", File.ReadAllText(LockFile).Trim()).WaitForExit()
         Host.WaitForExit(20000)
     End Sub
 
