@@ -28,6 +28,14 @@ Public Class DataLayerTests
     End Sub
 
     <Fact>
+    Public Sub CheckIPStopsCountingAnAttemptOnceItIsTheGivenMinutesOld()
+        NewDatabase()
+        dl.InsertAttack("10.0.0.9", 1, Now.AddMinutes(-9))
+        dl.InsertAttack("10.0.0.9", 1, Now.AddMinutes(-10))
+        Assert.Equal(1L, dl.CheckIP("10.0.0.9", 10))
+    End Sub
+
+    <Fact>
     Public Sub BlackListIPStoresAddressDateAndNote()
         NewDatabase()
         dl.BlackListIP("10.0.0.4", #12/1/2026 8:00:00 PM#, "too many")

@@ -18,7 +18,7 @@ Public Class GuiTests
     Public Sub New()
         ' The window opens winfail2ban.exe.config from the working folder.
         Directory.CreateDirectory(Settings)
-        File.Copy(Path.Combine(ServiceRun.Root, "bin", "winfail2ban.exe.config"), Path.Combine(Settings, "winfail2ban.exe.config"))
+        File.Copy(ServiceRun.SettingsFile, Path.Combine(Settings, "winfail2ban.exe.config"))
         Environment.CurrentDirectory = Settings
     End Sub
 
@@ -97,7 +97,8 @@ Public Class GuiTests
     Public Sub SettingsScreensShowTheSettingsAndSaveOnlyWhatChanged()
         NewDatabase()
         Dim configFile = Path.Combine(Settings, "winfail2ban.exe.config")
-        Dim original = File.ReadAllText(configFile)
+        ' The window writes the file without the final line break that the shipped one has.
+        Dim original = File.ReadAllText(configFile).TrimEnd()
         AppConfigFileSettings.UpdateAppSettings("SMTPReceiverAddress", "admin@example.com")
         Dim window = Open()
 

@@ -2,9 +2,10 @@ Imports System.IO
 Imports System.Xml
 
 ''' <summary>
-''' The service started as the README starts it: the build's programs and settings copied to a
-''' folder of its own with a new database, settings changed in its winfail2ban.exe.config, its own
-''' event log, stubs/ on PATH, run by mono-service until Dispose stops it.
+''' The service started as the README starts it: the build's programs and the shipped settings
+''' copied to a folder of its own with a new database, settings changed in its
+''' winfail2ban.exe.config, its own event log, stubs/ on PATH, run by mono-service until Dispose
+''' stops it.
 ''' </summary>
 Public NotInheritable Class ServiceRun
     Implements IDisposable
@@ -12,14 +13,17 @@ Public NotInheritable Class ServiceRun
     Public Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "winfail2ban-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly Host As Process
+    ' The settings as shipped, whatever a try has changed in bin/.
+    Public Shared ReadOnly SettingsFile As String = Path.Combine(Root, "002_WinFail2Ban", "src", "app.config")
     ' Beside the test assembly, where the settings window in this process looks for it.
     Private Shared ReadOnly LockFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WinFail2Ban.lock")
 
     Public Sub New(ParamArray settings() As String)
         Directory.CreateDirectory(Folder)
-        For Each file In {"*.exe", "*.dll", "*.config"}.SelectMany(Function(pattern) Directory.GetFiles(Path.Combine(Root, "bin"), pattern))
+        For Each file In {"*.exe", "*.dll"}.SelectMany(Function(pattern) Directory.GetFiles(Path.Combine(Root, "bin"), pattern))
             IO.File.Copy(file, Path.Combine(Folder, Path.GetFileName(file)))
         Next
+        IO.File.Copy(SettingsFile, Path.Combine(Folder, "winfail2ban.exe.config"))
         NewDatabase()
         IO.File.Copy(DatabaseFile, Path.Combine(Folder, "winfail2ban.mdb"))
         Dim config As New XmlDocument

@@ -68,6 +68,17 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
+    Public Sub AValueThatIsNoAddressIsBlackListedButReachesNoCommandLine()
+        Using service As New ServiceRun("VerboseLogging=True", "Threshold=1", "BadRouteBanning=True", "IPTableBanning=True")
+            service.Raise("MSSQLSERVER", 18456, "Login failed for user 'sa'.")
+            service.Raise("MSSQLSERVER", 18456, "Login failed for user 'sa'.")
+            ServiceRun.WaitFor(Function() service.Log.Contains("Ban_BadRoute ERROR"))
+            Assert.Equal("ERROR", service.Query("SELECT group_concat(IPAddress) FROM BlackList"))
+            Assert.False(File.Exists(Path.Combine(service.Folder, "cmd.exe.log")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ABanIsMailedThroughTheSmtpServer()
         Using smtp As New SmtpListener(), service As New ServiceRun("VerboseLogging=True", "Threshold=1", "SMTPNotification=True",
                 "SMTPServer=127.0.0.1", "SMTPReceiverAddress=admin@example.com", "SMTPSenderAddress=winfail2ban@example.com")
