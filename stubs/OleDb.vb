@@ -1,7 +1,8 @@
 ' Stand-in for the Jet OLE DB provider (System.Data.OleDb and ADOX.Catalog), which this machine
 ' does not have. Same names and only the members the program calls, over SQLite (Mono.Data.Sqlite).
 ' Jet's SQL runs unchanged: int IDENTITY columns number themselves, DATEDIFF, Now and month are
-' SQL functions, and date literals written as text in the current culture are stored as ISO dates.
+' SQL functions, and date parameters and date literals written as text in the current culture are
+' stored as ISO dates.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -71,7 +72,7 @@ Namespace Global.System.Data.OleDb
             Dim command As New SqliteCommand(sql, Connection.Sqlite)
             ' OLE DB parameters are positional: each value fills the next ? mark.
             For Each value In Parameters.Values
-                command.Parameters.Add(New SqliteParameter With {.Value = value})
+                command.Parameters.Add(New SqliteParameter With {.Value = If(TypeOf value Is Date, CDate(value).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture), value)})
             Next
             Try
                 Return work(command)

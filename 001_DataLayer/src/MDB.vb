@@ -38,6 +38,7 @@ Module MDB
 
             ' CreateTableSchema opens this connection itself if it is not already open.
             CreateTableSchema(MDBConn)
+            MDBConn.Close()
 
             TextFileLogging("Database Schema created succesfully !")
 
@@ -212,6 +213,8 @@ Module MDB
 
             Else
 
+                con.Close()
+
                 Return True
 
             End If
@@ -278,7 +281,7 @@ Module MDB
             Dim sql As String = ""
 
             ' Insert record query
-            sql = "INSERT INTO [Attacks](" & "[IPAddress], " & "[Plugin], " & "[AttackDate]" & ") VALUES(" & "?, " & Plugin & ", '" & AttackDate & "'" & ")"
+            sql = "INSERT INTO [Attacks](" & "[IPAddress], " & "[Plugin], " & "[AttackDate]" & ") VALUES(" & "?, " & Plugin & ", ?" & ")"
 
             ' Open/create connection
             If MDBConn Is Nothing Then
@@ -295,6 +298,7 @@ Module MDB
             ' OLE DB parameters are positional. The order of AddWithValue calls must follow the
             ' order of ? marks in the SQL.
             MDBComm.Parameters.AddWithValue("?", IPAddress)
+            MDBComm.Parameters.AddWithValue("?", AttackDate)
 
             Try
                 MDBComm.ExecuteNonQuery()
@@ -302,8 +306,8 @@ Module MDB
             Catch oleEx As OleDbException
 
                 ' Only this error code starts recovery: build the schema, then run the same
-                ' command once more with its parameters still bound. A second failure is ignored,
-                ' and the method still returns True.
+                ' command once more with its parameters still bound. A second failure, like any
+                ' other error, goes to the handler below, which logs it and returns False.
                 If oleEx.ErrorCode = -2147217865 Then
                     'This could mean that I have a wrong table schema or no table at all
                     CreateTableSchema(MDBConn)
@@ -313,8 +317,13 @@ Module MDB
                             MDBComm.CommandText = sql
                             MDBComm.ExecuteNonQuery()
                         Catch ex As Exception
+                            Throw
                         End Try
                     End If
+
+                Else
+
+                    Throw
 
                 End If
 
@@ -370,7 +379,7 @@ Module MDB
             Dim sql As String = ""
 
             ' Insert record query
-            sql = "INSERT INTO [BlackList](" & "[IPAddress], " & "[BannedDate], " & "[Note]" & ") VALUES(" & "?, '" & AttackDate & "', ?" & ")"
+            sql = "INSERT INTO [BlackList](" & "[IPAddress], " & "[BannedDate], " & "[Note]" & ") VALUES(" & "?, ?, ?" & ")"
 
             ' Open/create connection
             If MDBConn Is Nothing Then
@@ -385,8 +394,9 @@ Module MDB
             ' Create command
             Dim MDBComm As New OleDbCommand(sql, MDBConn)
             MDBComm.Parameters.AddWithValue("?", IPAddress)
-            ' Note is the second ? (after IPAddress), because BannedDate is written inline. A
-            ' Nothing note is passed as an empty string.
+            MDBComm.Parameters.AddWithValue("?", AttackDate)
+            ' Note is the third ?, after IPAddress and BannedDate. A Nothing note is passed as an
+            ' empty string.
             MDBComm.Parameters.AddWithValue("?", If(Note, ""))
 
             Try
@@ -403,11 +413,14 @@ Module MDB
                             MDBComm.CommandText = sql
                             MDBComm.ExecuteNonQuery()
                         Catch ex As Exception
+                            Throw
                         End Try
                     End If
                 Else
 
                     TextFileLogging(oleEx.Message)
+
+                    Return False
 
                 End If
 
@@ -493,8 +506,11 @@ Module MDB
                             MDBComm.CommandText = sql
                             AttackCount = MDBComm.ExecuteScalar
                         Catch ex As Exception
+                            TextFileLogging(ex.Message)
                         End Try
                     End If
+                Else
+                    TextFileLogging(oleEx.Message)
                 End If
 
             End Try
@@ -569,8 +585,11 @@ Module MDB
                             MDBComm.CommandText = sql
                             MDBReturnStats = MDBComm.ExecuteScalar
                         Catch ex As Exception
+                            TextFileLogging(ex.Message)
                         End Try
                     End If
+                Else
+                    TextFileLogging(oleEx.Message)
                 End If
 
             End Try
