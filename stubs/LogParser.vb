@@ -47,6 +47,10 @@ Namespace Global.MSUtil
         Public Sub moveNext()
             Position += 1
         End Sub
+
+        ' Execute read the whole file, so nothing stays open.
+        Public Sub close()
+        End Sub
     End Class
 
     Friend Class ILogRecord

@@ -74,6 +74,8 @@ Module FTP
         Catch
 
             Throw
+        Finally
+            If logRecordset IsNot Nothing Then logRecordset.close()
         End Try
 
         Return temp

@@ -127,8 +127,9 @@ Public Class Firewall
         myStreamReader = myProcess.StandardOutput
         'Read the standard output of the process
         mystring = myStreamReader.ReadToEnd
-        ' This waits at most 30 seconds, then carries on whether or not the command has exited.
-        myProcess.WaitForExit(30000)
+        ' This waits at most 30 seconds, then ends a command that has not exited.
+        If Not myProcess.WaitForExit(30000) Then myProcess.Kill()
+        myProcess.Dispose()
         Return mystring
     End Function
 

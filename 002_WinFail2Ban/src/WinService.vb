@@ -92,6 +92,7 @@ Public Class WinService
     'Stop this service.
     Protected Overrides Sub OnStop()
         TextFileLogging("Stopping " & name & " " & version)
-        Thread1.Suspend()
+        ' Thread1 is Nothing when OnStart failed before creating it.
+        If Thread1 IsNot Nothing Then Thread1.Suspend()
     End Sub
 End Class
