@@ -25,6 +25,10 @@ Namespace Global.System.ServiceProcess
                 End Try
             End If
         End Sub
+
+        ' The lock file is read and closed by Refresh, so there is nothing left to release.
+        Public Sub Close()
+        End Sub
     End Class
 
 End Namespace

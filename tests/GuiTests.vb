@@ -97,6 +97,7 @@ Public Class GuiTests
     Public Sub SettingsScreensShowTheSettingsAndSaveOnlyWhatChanged()
         NewDatabase()
         Dim configFile = Path.Combine(Settings, "winfail2ban.exe.config")
+        File.WriteAllText(configFile, File.ReadAllText(configFile).Replace("  <appSettings>", "  <!-- service -->" & vbLf & "  <appSettings>" & vbLf & "    <!-- keys -->"))
         ' The window writes the file without the final line break that the shipped one has.
         Dim original = File.ReadAllText(configFile).TrimEnd()
         AppConfigFileSettings.UpdateAppSettings("SMTPReceiverAddress", "admin@example.com")

@@ -9,12 +9,12 @@ Public Class AppConfigFileSettings
         Dim x As New System.Xml.XmlDocument
         x.XmlResolver = Nothing
         x.Load(ConfigFile)
-        For Each [Each] As XmlElement In x.DocumentElement
+        For Each [Each] As XmlNode In x.DocumentElement
             If [Each].Name = "appSettings" Then
                 For Each i As XmlNode In [Each].ChildNodes
                     ' Matching goes by attribute position: the first attribute is taken as the key
                     ' and the second as the value, whatever their names.
-                    If i.Attributes(0).Value = KeyName Then
+                    If i.NodeType = XmlNodeType.Element AndAlso i.Attributes(0).Value = KeyName Then
                         i.Attributes(1).Value = KeyValue
                     End If
                 Next
@@ -27,10 +27,10 @@ Public Class AppConfigFileSettings
         Dim x As New System.Xml.XmlDocument
         x.XmlResolver = Nothing
         x.Load(ConfigFile)
-        For Each [Each] As XmlElement In x.DocumentElement
+        For Each [Each] As XmlNode In x.DocumentElement
             If [Each].Name = "appSettings" Then
                 For Each i As XmlNode In [Each].ChildNodes
-                    If i.Attributes(0).Value = KeyName Then
+                    If i.NodeType = XmlNodeType.Element AndAlso i.Attributes(0).Value = KeyName Then
                         Return i.Attributes(1).Value
                     End If
                 Next

@@ -48,6 +48,7 @@ Public Class ConfigureFrm
             Else
                 PictureBox3.Image = New Bitmap(_imageStreamMainOFF)
             End If
+            service.Close()
         Catch ex As Exception
             ' The hint appears only on this exact message text; the full error is shown either
             ' way.
@@ -59,14 +60,19 @@ Public Class ConfigureFrm
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
-        ' Sound starts on, so the first click switches to the off icon.
+        ' Sound starts on, so the first click switches to the off icon. Each stream is read again
+        ' from its start, and the icon it replaces is released.
+        Dim OldImage As Image = PictureBox2.Image
         If SoundStatus Then
+            _imageStreamOFF.Position = 0
             PictureBox2.Image = New Bitmap(_imageStreamOFF)
             SoundStatus = False
         Else
+            _imageStreamON.Position = 0
             PictureBox2.Image = New Bitmap(_imageStreamON)
             SoundStatus = True
         End If
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
