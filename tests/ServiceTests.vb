@@ -41,13 +41,18 @@ Public Class ServiceTests
     Public Sub FtpFailedLoginStoresTheLastAddressAskedForAPasswordInTheNewestLogAsPlugin3()
         Using service As New ServiceRun("VerboseLogging=True")
             Dim site = Directory.CreateDirectory(Path.Combine(service.Folder, "LogFiles", "MSFTPSVC1")).FullName
+            ' A log where nobody was asked for a password yet gives no address, and the watch goes on.
+            File.WriteAllText(Path.Combine(site, "ex261218.log"), "#Fields: time c-ip cs-method sc-status" & vbLf & "09:59:59 10.4.4.9 QUIT 221" & vbLf)
+            service.Raise("MSFTPSVC", 100, "The server was unable to logon the Windows NT account 'bob'.")
+            service.Raise("MSSQLSERVER", 18456, "Login failed for user 'sa'. [CLIENT: 10.4.4.9]")
+            ServiceRun.WaitFor(Function() service.Query("SELECT COUNT(*) FROM Attacks") = 1)
             File.WriteAllText(Path.Combine(site, "ex261217.log"), "#Fields: time c-ip cs-method sc-status" & vbLf & "09:00:00 10.4.4.1 USER 331" & vbLf)
             File.WriteAllText(Path.Combine(site, "ex261218.log"), "#Software: Microsoft Internet Information Services 6.0" & vbLf &
                 "#Fields: time c-ip cs-method sc-status" & vbLf & "10:00:01 10.4.4.2 USER 331" & vbLf &
                 "10:00:02 10.4.4.3 USER 331" & vbLf & "10:00:03 10.4.4.3 PASS 530" & vbLf & "10:00:04 10.4.4.4 QUIT 221" & vbLf)
             service.Raise("MSFTPSVC", 100, "The server was unable to logon the Windows NT account 'bob'.")
-            ServiceRun.WaitFor(Function() service.Query("SELECT COUNT(*) FROM Attacks") = 1)
-            Assert.Equal("10.4.4.3 3", service.Query("SELECT group_concat(IPAddress || ' ' || Plugin) FROM Attacks"))
+            ServiceRun.WaitFor(Function() service.Query("SELECT COUNT(*) FROM Attacks") = 2)
+            Assert.Equal("10.4.4.9 2,10.4.4.3 3", service.Query("SELECT group_concat(IPAddress || ' ' || Plugin) FROM Attacks"))
         End Using
     End Sub
 

@@ -67,9 +67,9 @@ Module FTP
                 logRecordset.moveNext()
             End While
 
-            ' With no matching rows, record stays Nothing. The resulting exception is rethrown to
-            ' the caller.
-            temp = CType(record.getValue(0), String)
+            ' With no matching rows, record stays Nothing and so does the result, which
+            ' AttackDetected skips as blank.
+            If record IsNot Nothing Then temp = CType(record.getValue(0), String)
 
         Catch
 
