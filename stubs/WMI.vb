@@ -56,8 +56,14 @@ Friend Class SWbemEventSource
                 Dim count As Integer
                 Seen.TryGetValue(log.Log, count)
                 If log.Entries.Count > count Then
+                    Dim entry As EventLogEntry
+                    Try
+                        entry = log.Entries(count)
+                    Catch ex As NullReferenceException
+                        ' Mono reads an entry that is still being written as incomplete: next turn.
+                        Continue For
+                    End Try
                     Seen(log.Log) = count + 1
-                    Dim entry = log.Entries(count)
                     Return New InstanceCreationEvent With {.TargetInstance = New Win32_NTLogEvent With {
                         .EventCode = CInt(entry.InstanceId And &HFFFF), .SourceName = entry.Source, .Message = entry.Message}}
                 End If
