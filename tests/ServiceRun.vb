@@ -70,6 +70,9 @@ Public NotInheritable Class ServiceRun
     ''' <summary>Stops the service as the README does, and waits for its process to end.</summary>
     Public Sub [Stop]()
         If Host.HasExited Then Return
+        ' mono-service takes SIGTERM as a stop once it handles the signal (bit 15 of SigCgt); before
+        ' that, the signal ends it and leaves its lock file behind.
+        WaitFor(Function() (Convert.ToInt64(File.ReadAllLines("/proc/" & Host.Id & "/status").First(Function(l) l.StartsWith("SigCgt:")).Substring(7).Trim(), 16) And &H4000L) <> 0)
         Process.Start("kill", File.ReadAllText(LockFile).Trim()).WaitForExit()
         Host.WaitForExit(20000)
     End Sub
