@@ -1,8 +1,7 @@
 ' Stand-in for the Jet OLE DB provider (System.Data.OleDb and ADOX.Catalog), which this machine
 ' does not have. Same names and only the members the program calls, over SQLite (Mono.Data.Sqlite).
 ' Jet's SQL runs unchanged: int IDENTITY columns number themselves, DATEDIFF, Now and month are
-' SQL functions, and date parameters and date literals written as text in the current culture are
-' stored as ISO dates.
+' SQL functions, and date parameters are stored as ISO text.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -39,6 +38,9 @@ Namespace Global.System.Data.OleDb
     Friend Class OleDbCommand
         Implements IDisposable
 
+        ' How a date is stored: ISO text, to the second.
+        Friend Const IsoDate As String = "yyyy-MM-dd HH:mm:ss"
+
         Public CommandText As String
         Public ReadOnly Parameters As New OleDbParameterCollection
         Private ReadOnly Connection As OleDbConnection
@@ -68,25 +70,16 @@ Namespace Global.System.Data.OleDb
 
         Private Function Run(Of T)(ByVal work As Func(Of SqliteCommand, T)) As T
             Dim sql = Regex.Replace(CommandText, "\bint IDENTITY\b", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
-            sql = Regex.Replace(sql, "'([^']*)'", AddressOf IsoDate)
             Dim command As New SqliteCommand(sql, Connection.Sqlite)
             ' OLE DB parameters are positional: each value fills the next ? mark.
             For Each value In Parameters.Values
-                command.Parameters.Add(New SqliteParameter With {.Value = If(TypeOf value Is Date, CDate(value).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture), value)})
+                command.Parameters.Add(New SqliteParameter With {.Value = If(TypeOf value Is Date, CDate(value).ToString(IsoDate, CultureInfo.InvariantCulture), value)})
             Next
             Try
                 Return work(command)
             Catch ex As SqliteException
                 Throw New OleDbException(ex.Message, If(ex.Message.Contains("no such table"), OleDbException.DB_E_NOTABLE, OleDbException.E_FAIL))
             End Try
-        End Function
-
-        Private Shared Function IsoDate(ByVal literal As Match) As String
-            Dim value As Date
-            If Date.TryParse(literal.Groups(1).Value, CultureInfo.CurrentCulture, DateTimeStyles.None, value) Then
-                Return "'" & value.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
-            End If
-            Return literal.Value
         End Function
     End Class
 
@@ -122,7 +115,7 @@ Namespace Global.System.Data.OleDb
     Friend Class JetNow
         Inherits SqliteFunction
         Public Overrides Function Invoke(ByVal args() As Object) As Object
-            Return Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
+            Return Now.ToString(OleDbCommand.IsoDate, CultureInfo.InvariantCulture)
         End Function
     End Class
 
