@@ -14,7 +14,7 @@ Public NotInheritable Class ServiceRun
     Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "winfail2ban-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly Host As Process
     ' The settings as shipped, whatever a try has changed in bin/.
-    Public Shared ReadOnly SettingsFile As String = Path.Combine(Root, "002_WinFail2Ban", "src", "app.config")
+    Public Shared ReadOnly SettingsFile As String = Path.Combine(Root, "WinFail2Ban", "app.config")
     ' Beside the test assembly, where the settings window in this process looks for it.
     Private Shared ReadOnly LockFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WinFail2Ban.lock")
 
