@@ -106,9 +106,9 @@ Module MDB
             MDBComm.ExecuteNonQuery()
 
 
-        Catch sql As OleDbException
+        Catch oleEx As OleDbException
 
-            TextFileLogging(sql.ToString)
+            TextFileLogging(oleEx.ToString)
 
 
         End Try
@@ -219,10 +219,10 @@ Module MDB
 
             End If
 
-        Catch sql As OleDbException
+        Catch oleEx As OleDbException
 
             ' Only OleDbException is caught here. Other exceptions go to the caller.
-            MDBLastLog = sql.ToString
+            MDBLastLog = oleEx.ToString
 
             TextFileLogging("Connection failed" & ControlChars.NewLine & MDBLastLog)
 
@@ -313,12 +313,8 @@ Module MDB
                     CreateTableSchema(MDBConn)
 
                     If sql <> "" Then
-                        Try
-                            MDBComm.CommandText = sql
-                            MDBComm.ExecuteNonQuery()
-                        Catch ex As Exception
-                            Throw
-                        End Try
+                        MDBComm.CommandText = sql
+                        MDBComm.ExecuteNonQuery()
                     End If
 
                 Else
@@ -362,10 +358,10 @@ Module MDB
     ''' Insert blacklist entry in MDB
     ''' </summary>
     ''' <param name="IPAddress">banned address</param>
-    ''' <param name="AttackDate">date of the ban</param>
+    ''' <param name="BannedDate">date of the ban</param>
     ''' <param name="Note">note</param>
     ''' <returns>True if the insert was run</returns>
-    Public Function MDBBlackListIP(ByVal IPAddress As String, ByVal AttackDate As Date, _
+    Public Function MDBBlackListIP(ByVal IPAddress As String, ByVal BannedDate As Date, _
                                     ByVal Note As String) As Boolean
 
         Try
@@ -394,7 +390,7 @@ Module MDB
             ' Create command
             Dim MDBComm As New OleDbCommand(sql, MDBConn)
             MDBComm.Parameters.AddWithValue("?", IPAddress)
-            MDBComm.Parameters.AddWithValue("?", AttackDate)
+            MDBComm.Parameters.AddWithValue("?", BannedDate)
             ' Note is the third ?, after IPAddress and BannedDate. A Nothing note is passed as an
             ' empty string.
             MDBComm.Parameters.AddWithValue("?", If(Note, ""))
@@ -409,12 +405,8 @@ Module MDB
                     CreateTableSchema(MDBConn)
 
                     If sql <> "" Then
-                        Try
-                            MDBComm.CommandText = sql
-                            MDBComm.ExecuteNonQuery()
-                        Catch ex As Exception
-                            Throw
-                        End Try
+                        MDBComm.CommandText = sql
+                        MDBComm.ExecuteNonQuery()
                     End If
                 Else
 
