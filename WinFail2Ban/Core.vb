@@ -98,7 +98,7 @@ Module Core
         Dim objEvents As Object
         Dim objEvent As Object
         Dim objInstance As Object
-        Dim strEventCode As Integer
+        Dim intEventCode As Integer
         Dim strSourceName As String
         Dim strMessage As String
         Dim endTime As Integer
@@ -124,7 +124,7 @@ Module Core
                 ' NextEvent blocks until the next event-log entry is created.
                 objEvent = objEvents.NextEvent
                 objInstance = objEvent.TargetInstance
-                strEventCode = objInstance.EventCode
+                intEventCode = objInstance.EventCode
                 strSourceName = objInstance.SourceName
                 ' A missing message becomes "N/A", which contains none of the markers the parsers
                 ' look for.
@@ -137,11 +137,11 @@ Module Core
                 ' The plugin codes are 1 for RDP, 2 for SQL Server and 3 for FTP, and they are
                 ' stored with the attack. Event 529 counts only when its message contains USER32,
                 ' compared case-insensitively.
-                If strEventCode = 529 And InStr(UCase(strMessage), "USER32") <> 0 Then
+                If intEventCode = 529 And InStr(UCase(strMessage), "USER32") <> 0 Then
                     AttackDetected(ParseRDPMessage(strMessage), 1, Now)
-                ElseIf strEventCode = 18456 Then
+                ElseIf intEventCode = 18456 Then
                     AttackDetected(ParseMSSQLMessage(strMessage), 2, Now)
-                ElseIf strEventCode = 100 And UCase(strSourceName) = "MSFTPSVC" Then
+                ElseIf intEventCode = 100 And UCase(strSourceName) = "MSFTPSVC" Then
                     ' This event carries no address, so it is read from the FTP log instead. A
                     ' blank result is skipped by AttackDetected.
                     AttackDetected(ParseFTPMessage(), 3, Now)

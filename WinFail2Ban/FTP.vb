@@ -71,9 +71,6 @@ Module FTP
             ' AttackDetected skips as blank.
             If record IsNot Nothing Then temp = CType(record.getValue(0), String)
 
-        Catch
-
-            Throw
         Finally
             If logRecordset IsNot Nothing Then logRecordset.close()
         End Try

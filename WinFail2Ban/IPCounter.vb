@@ -7,7 +7,7 @@ Imports System.DirectoryServices
 Imports System.Math
 Imports System.Web.Mail
 
-Public Class Class1
+Public Class IPCounter
     Private _IPValue As String = ""
     Private _NumValue As Long = 1
     Private _CreateTime As DateTime = Now()

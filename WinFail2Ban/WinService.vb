@@ -20,7 +20,7 @@ Public Class WinService
     Private version As String
     Private name As String
 
-    Dim Thread1 As System.Threading.Thread
+    Dim WatchThread As System.Threading.Thread
 
     Public Sub New()
         MyBase.New()
@@ -63,7 +63,6 @@ Public Class WinService
         Try
             version = System.Reflection.Assembly.GetExecutingAssembly.GetName().Version.Major & "." & System.Reflection.Assembly.GetExecutingAssembly.GetName().Version.Minor
             name = System.Reflection.Assembly.GetExecutingAssembly.GetName().Name
-            Dim commandLineArgs As String() = Environment.GetCommandLineArgs()
 
             ' Settings are loaded before the first log entry so that VerboseLogging decides its
             ' wording.
@@ -80,10 +79,10 @@ Public Class WinService
             End If
 
             ' Start the thread
-            Thread1 = New Thread(AddressOf WaitForEvent)
+            WatchThread = New Thread(AddressOf WaitForEvent)
             ' A background thread, so that the process can end once the service has stopped.
-            Thread1.IsBackground = True
-            Thread1.Start()
+            WatchThread.IsBackground = True
+            WatchThread.Start()
         Catch ex As Exception
             TextFileLogging(ex.ToString)
         End Try
@@ -92,7 +91,7 @@ Public Class WinService
     'Stop this service.
     Protected Overrides Sub OnStop()
         TextFileLogging("Stopping " & name & " " & version)
-        ' Thread1 is Nothing when OnStart failed before creating it.
-        If Thread1 IsNot Nothing Then Thread1.Suspend()
+        ' WatchThread is Nothing when OnStart failed before creating it.
+        If WatchThread IsNot Nothing Then WatchThread.Suspend()
     End Sub
 End Class

@@ -97,9 +97,9 @@ Public Class ServiceTests
     End Sub
 
     <Fact>
-    Public Sub Class1CountsFromOneAndRaisesEndTimeAtOnceThenEveryTenSeconds()
+    Public Sub IPCounterCountsFromOneAndRaisesEndTimeAtOnceThenEveryTenSeconds()
         Dim fired As Integer
-        Dim item As New WinFail2Ban.Class1
+        Dim item As New WinFail2Ban.IPCounter
         AddHandler item.EndTime, Sub() Threading.Interlocked.Increment(fired)
         item.Increase()
         Assert.Equal("2", item.Number)
