@@ -9,9 +9,9 @@ Public Class AppConfigFileSettings
         Dim x As New System.Xml.XmlDocument
         x.XmlResolver = Nothing
         x.Load(ConfigFile)
-        For Each [Each] As XmlNode In x.DocumentElement
-            If [Each].Name = "appSettings" Then
-                For Each i As XmlNode In [Each].ChildNodes
+        For Each section As XmlNode In x.DocumentElement
+            If section.Name = "appSettings" Then
+                For Each i As XmlNode In section.ChildNodes
                     ' Matching goes by attribute position: the first attribute is taken as the key
                     ' and the second as the value, whatever their names.
                     If i.NodeType = XmlNodeType.Element AndAlso i.Attributes(0).Value = KeyName Then
@@ -27,9 +27,9 @@ Public Class AppConfigFileSettings
         Dim x As New System.Xml.XmlDocument
         x.XmlResolver = Nothing
         x.Load(ConfigFile)
-        For Each [Each] As XmlNode In x.DocumentElement
-            If [Each].Name = "appSettings" Then
-                For Each i As XmlNode In [Each].ChildNodes
+        For Each section As XmlNode In x.DocumentElement
+            If section.Name = "appSettings" Then
+                For Each i As XmlNode In section.ChildNodes
                     If i.NodeType = XmlNodeType.Element AndAlso i.Attributes(0).Value = KeyName Then
                         Return i.Attributes(1).Value
                     End If

@@ -1,5 +1,5 @@
 Public Class ViewDataFrm
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ViewDataFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ClearBeforeFill is set, so each Fill replaces rows rather than appending.
         Me.AttacksTableAdapter.Fill(Me.AttacksDS.Attacks)
 
