@@ -46,6 +46,12 @@ Public Class GuiTests
         Return CType(CType(icon, PictureBox).Image, Bitmap).GetPixel(16, 16)
     End Function
 
+    ''' <summary>Each row of a screen's grid, its cells joined by spaces.</summary>
+    Private Shared Function GridRows(ByVal screen As Form) As String()
+        Dim grid = CType(screen.Controls("DataGridView1"), DataGridView)
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+    End Function
+
     <Fact>
     Public Sub StartsAsksToCreateTheDatabaseAndShowsTheServiceState()
         RemoveDatabase()
@@ -88,8 +94,7 @@ Public Class GuiTests
         Dim dl As New DataLayer.DBClass
         dl.InsertAttack("10.0.1.1", 1, #12/1/2026 10:00:00 AM#)
         dl.InsertAttack("10.0.1.2", 3, #12/2/2026 11:30:00 AM#)
-        Dim grid = CType(Click(Open(), "PictureBox1").Controls("DataGridView1"), DataGridView)
-        Dim rows = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
+        Dim rows = GridRows(Click(Open(), "PictureBox1"))
         Assert.Equal({"10.0.1.1 RDP " & #12/1/2026 10:00:00 AM#, "10.0.1.2 FTP " & #12/2/2026 11:30:00 AM#}, rows)
     End Sub
 
@@ -133,8 +138,7 @@ Public Class GuiTests
         dl.InsertAttack("10.0.2.1", 1, #3/4/2026#)
         dl.InsertAttack("10.0.2.2", 2, #3/5/2026#)
         dl.InsertAttack("10.0.2.3", 3, #11/6/2026#)
-        Dim grid = CType(Click(Open(), "PictureBox6").Controls("DataGridView1"), DataGridView)
-        Dim counts = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToArray()
+        Dim counts = GridRows(Click(Open(), "PictureBox6"))
         Assert.Equal(12, counts.Length)
         Assert.Equal(MonthName(3) & " 2 1 0", counts(2))
         Assert.Equal(MonthName(11) & " 0 0 1", counts(10))
